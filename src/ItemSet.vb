@@ -286,7 +286,7 @@ Module ItemSet
             Next
             ' Files at this level are moved before the subfolders are walked.
             For Each InDirPath As String In IO.Directory.GetDirectories(stSourcePath)
-                SubDirFileCopy(InDirPath, stDestPath, inFile)
+                failureCount = failureCount + SubDirFileCopy(InDirPath, stDestPath, inFile)
             Next
         Catch ex As Exception
             Throw
