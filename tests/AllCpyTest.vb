@@ -31,6 +31,26 @@ Public Class AllCpyTest
     End Sub
 
     <Fact>
+    Public Sub CopyModeKeepsOriginalsAndSkipsExisting()
+        Dim inDir As String = Dialogs.NewDir(), outDir As String = Dialogs.NewDir()
+        Dialogs.Touch(IO.Path.Combine(inDir, "a.txt"))
+        Dialogs.Touch(IO.Path.Combine(inDir, "sub", "b.txt"))
+        IO.File.WriteAllText(IO.Path.Combine(outDir, "a.txt"), "old")
+        Using f As New AllCpy, d As New Dialogs(Nothing, DialogResult.Yes)
+            f.Show()
+            f.txtIn.Text = inDir
+            f.txtOut.Text = outDir
+            f.Command1.PerformClick()
+            Assert.Contains("コピー処理完了", d.Texts.Last())
+            Assert.Contains("処理エラー発生件数　　：0", d.Texts.Last())
+        End Using
+        Assert.Equal("b.txt", IO.File.ReadAllText(IO.Path.Combine(outDir, "sub", "b.txt")))
+        Assert.Equal("old", IO.File.ReadAllText(IO.Path.Combine(outDir, "a.txt")))
+        Assert.True(IO.File.Exists(IO.Path.Combine(inDir, "a.txt")))
+        Assert.True(IO.File.Exists(IO.Path.Combine(inDir, "sub", "b.txt")))
+    End Sub
+
+    <Fact>
     Public Sub FolderCheckStopsOrFillsOrCreates()
         Dim inDir As String = Dialogs.NewDir()
         Using f As New AllCpy
