@@ -27,6 +27,7 @@ Partial Class start
         Me.Command1 = New System.Windows.Forms.Button()
         Me.Command2 = New System.Windows.Forms.Button()
         Me.Command3 = New System.Windows.Forms.Button()
+        Me.Command4 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
@@ -80,11 +81,25 @@ Partial Class start
         Me.Command3.Text = "特定複数ファイル統一処理"
         Me.Command3.UseVisualStyleBackColor = False
         '
+        'Command4
+        '
+        Me.Command4.BackColor = System.Drawing.SystemColors.Control
+        Me.Command4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Command4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Command4.Location = New System.Drawing.Point(12, 142)
+        Me.Command4.Name = "Command4"
+        Me.Command4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Command4.Size = New System.Drawing.Size(220, 30)
+        Me.Command4.TabIndex = 3
+        Me.Command4.Text = "作者別フォルダ統一処理"
+        Me.Command4.UseVisualStyleBackColor = False
+        '
         'start
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(244, 222)
+        Me.Controls.Add(Me.Command4)
         Me.Controls.Add(Me.Command3)
         Me.Controls.Add(Me.Command2)
         Me.Controls.Add(Me.Command1)
@@ -101,4 +116,5 @@ Partial Class start
     Public WithEvents Command1 As System.Windows.Forms.Button
     Public WithEvents Command2 As System.Windows.Forms.Button
     Public WithEvents Command3 As System.Windows.Forms.Button
+    Public WithEvents Command4 As System.Windows.Forms.Button
 End Class

@@ -15,4 +15,9 @@ Public Class start
         MultiOne.Show()
     End Sub
 
+    '作者別フォルダ統一処理
+    Private Sub Command4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command4.Click
+        AuthorOne.Show()
+    End Sub
+
 End Class

@@ -39,6 +39,12 @@ Friend Class Dialogs
         Timer1.Dispose()
     End Sub
 
+    ''' <summary>The rows of a DoCpy list as "name>destination folder name>kind".</summary>
+    Public Shared Function Rows(ByVal f As Form) As List(Of String)
+        Return f.Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)() _
+            .Select(Function(i) i.Text & ">" & IO.Path.GetFileName(i.SubItems(1).Text) & ">" & i.SubItems(2).Text).ToList()
+    End Function
+
     ''' <summary>A new empty folder under the temp folder.</summary>
     Public Shared Function NewDir() As String
         Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "ralleren-" & Guid.NewGuid().ToString("N"))).FullName

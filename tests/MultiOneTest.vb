@@ -1,9 +1,4 @@
 Public Class MultiOneTest
-    Private Shared Function Rows(ByVal f As Form) As List(Of String)
-        Return f.Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)() _
-            .Select(Function(i) i.Text & ">" & IO.Path.GetFileName(i.SubItems(1).Text) & ">" & i.SubItems(2).Text).ToList()
-    End Function
-
     <Fact>
     Public Sub ListsSetsAndDoCpyMovesTickedRows()
         Dim inDir As String = Dialogs.NewDir(), outDir As String = Dialogs.NewDir()
@@ -12,7 +7,7 @@ Public Class MultiOneTest
         Next
         Dim listed As List(Of String) = Nothing
         Using f As New MultiOne, d As New Dialogs(Sub(o)
-                                                     listed = Rows(o)
+                                                     listed = Dialogs.Rows(o)
                                                      CType(o, DoCpy).Check2.Checked = False
                                                      CType(o, DoCpy).Button1.PerformClick()
                                                  End Sub)
@@ -36,7 +31,7 @@ Public Class MultiOneTest
         Next
         Dim listed As List(Of String) = Nothing
         Using f As New MultiOne, d As New Dialogs(Sub(o)
-                                                     listed = Rows(o)
+                                                     listed = Dialogs.Rows(o)
                                                      CType(o, DoCpy).Button2.PerformClick()
                                                  End Sub)
             f.Show()
