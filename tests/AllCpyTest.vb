@@ -52,13 +52,13 @@ Public Class AllCpyTest
 
     <Fact>
     Public Sub FolderCheckStopsOrFillsOrCreates()
-        Dim inDir As String = Dialogs.NewDir()
+        Dim inDir As String = Dialogs.NewDir(), outDir As String = Dialogs.NewDir()
         Using f As New AllCpy
             f.Show()
             f.Check2.Checked = False
             ' 入力フォルダなし: 中止
             f.txtIn.Text = IO.Path.Combine(inDir, "none")
-            f.txtOut.Text = IO.Path.Combine(inDir, "out1")
+            f.txtOut.Text = IO.Path.Combine(outDir, "out1")
             Using d As New Dialogs(Nothing, DialogResult.Yes)
                 f.Command1.PerformClick()
                 Assert.Contains("入力フォルダが存在しない", d.Texts.Last())
@@ -72,12 +72,12 @@ Public Class AllCpyTest
             End Using
             Assert.Equal(inDir, f.txtOut.Text)
             ' 出力フォルダなし: Yes で作成、No で中止
-            f.txtOut.Text = IO.Path.Combine(inDir, "out2")
+            f.txtOut.Text = IO.Path.Combine(outDir, "out2")
             Using d As New Dialogs(Nothing, DialogResult.Yes, DialogResult.Yes)
                 f.Command1.PerformClick()
             End Using
             Assert.True(IO.Directory.Exists(f.txtOut.Text))
-            f.txtOut.Text = IO.Path.Combine(inDir, "out3")
+            f.txtOut.Text = IO.Path.Combine(outDir, "out3")
             Using d As New Dialogs(Nothing, DialogResult.Yes, DialogResult.No)
                 f.Command1.PerformClick()
                 Assert.Equal("処理を終了します", d.Texts.Last())

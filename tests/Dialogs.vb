@@ -23,7 +23,7 @@ Friend Class Dialogs
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Modal AndAlso Not seen.Contains(f) Then
+            If f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then
                 seen.Add(f)
                 If f.GetType().Name = "MessageBoxForm" Then
                     Texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
