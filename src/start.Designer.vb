@@ -28,6 +28,7 @@ Partial Class start
         Me.Command2 = New System.Windows.Forms.Button()
         Me.Command3 = New System.Windows.Forms.Button()
         Me.Command4 = New System.Windows.Forms.Button()
+        Me.Command5 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
@@ -94,11 +95,25 @@ Partial Class start
         Me.Command4.Text = "作者別フォルダ統一処理"
         Me.Command4.UseVisualStyleBackColor = False
         '
+        'Command5
+        '
+        Me.Command5.BackColor = System.Drawing.SystemColors.Control
+        Me.Command5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Command5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Command5.Location = New System.Drawing.Point(12, 178)
+        Me.Command5.Name = "Command5"
+        Me.Command5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Command5.Size = New System.Drawing.Size(220, 30)
+        Me.Command5.TabIndex = 4
+        Me.Command5.Text = "名前表フォルダ振分処理"
+        Me.Command5.UseVisualStyleBackColor = False
+        '
         'start
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(244, 222)
+        Me.Controls.Add(Me.Command5)
         Me.Controls.Add(Me.Command4)
         Me.Controls.Add(Me.Command3)
         Me.Controls.Add(Me.Command2)
@@ -117,4 +132,5 @@ Partial Class start
     Public WithEvents Command2 As System.Windows.Forms.Button
     Public WithEvents Command3 As System.Windows.Forms.Button
     Public WithEvents Command4 As System.Windows.Forms.Button
+    Public WithEvents Command5 As System.Windows.Forms.Button
 End Class

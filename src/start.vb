@@ -20,4 +20,9 @@ Public Class start
         AuthorOne.Show()
     End Sub
 
+    '名前表フォルダ振分処理
+    Private Sub Command5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command5.Click
+        CsvOne.Show()
+    End Sub
+
 End Class

@@ -17,11 +17,13 @@ Public Class StartTest
         f.Command2.PerformClick()
         f.Command3.PerformClick()
         f.Command4.PerformClick()
+        f.Command5.PerformClick()
         Dim open = Application.OpenForms.Cast(Of Form).Select(Function(o) o.GetType()).ToList()
         Assert.Contains(GetType(AllCpy), open)
         Assert.Contains(GetType(SubCpy), open)
         Assert.Contains(GetType(MultiOne), open)
         Assert.Contains(GetType(AuthorOne), open)
+        Assert.Contains(GetType(CsvOne), open)
         For Each o As Form In Application.OpenForms.Cast(Of Form).ToList()
             o.Close()
         Next

@@ -1,0 +1,60 @@
+Public Class CsvOne
+
+    Public DoCpyInstance As DoCpy
+
+    '名前表フォルダ振分
+    Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
+        DoCpyInstance = New DoCpy
+
+        Me.Enabled = False
+        Me.Cursor = Cursors.WaitCursor
+        Call Moromoro.ListClear(DoCpyInstance)
+
+        Try
+
+            If Moromoro.InOutCheck(txtIn.Text, txtOut.Text) = False Then Exit Sub
+
+            '名前表の読み込み
+            If Moromoro.CsvRead(CsvPath.Text) = False Then
+                MessageBox.Show("名前表CSVファイルが読み込めないため、処理を終了します", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
+            End If
+
+            If DirCheck.Checked = True Then
+                If ItemSet.CsvReadDirSet(txtIn.Text, txtOut.Text, PerfectCheck.Checked, DoCpyInstance) = False Then
+                    MessageBox.Show("ファイルチェック時にエラーが発生したファイルが存在します、エラーログを確認してください", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
+            Else
+                If ItemSet.CsvReadFileSet(txtIn.Text, txtOut.Text, PerfectCheck.Checked, DoCpyInstance) = False Then
+                    MessageBox.Show("ファイルチェック時にエラーが発生したファイルが存在します、エラーログを確認してください", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
+            End If
+            Call Moromoro.ListSet(DoCpyInstance)
+            DoCpyInstance.ShowDialog()
+            DoCpyInstance.Dispose()
+
+        Catch ex As Exception
+            MessageBox.Show("予期せぬエラーが発生したため、処理を終了します" & vbCrLf & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
+        End Try
+
+    End Sub
+
+    '入力フォルダ設定
+    Private Sub Command4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command4.Click
+        If Moromoro.InOutSet() Then txtIn.Text = ItemSet.karipath
+    End Sub
+
+    '出力フォルダ設定
+    Private Sub Command5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command5.Click
+        If Moromoro.InOutSet() Then txtOut.Text = ItemSet.karipath
+    End Sub
+
+    '終了
+    Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
+        Me.Close()
+    End Sub
+
+End Class
