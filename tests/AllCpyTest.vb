@@ -1,9 +1,4 @@
 Public Class AllCpyTest
-    Private Shared Function LogText(ByVal name As String) As String
-        Dim path As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Log", name & "_" & Now.ToString("yyyyMMdd") & ".log")
-        Return If(IO.File.Exists(path), IO.File.ReadAllText(path), "")
-    End Function
-
     <Fact>
     Public Sub MoveModeMovesAllAndSkipsExisting()
         Dim inDir As String = Dialogs.NewDir(), outDir As String = Dialogs.NewDir()
@@ -26,8 +21,8 @@ Public Class AllCpyTest
         Assert.False(IO.File.Exists(IO.Path.Combine(inDir, "sub", "b.txt")))
         Assert.True(IO.File.Exists(IO.Path.Combine(inDir, "c.txt")))
         Assert.Equal("old", IO.File.ReadAllText(IO.Path.Combine(outDir, "c.txt")))
-        Assert.Contains("Through" & vbTab & IO.Path.Combine(inDir, "c.txt"), LogText("Log"))
-        Assert.Contains("Move" & vbTab & IO.Path.Combine(inDir, "a.txt"), LogText("Log"))
+        Assert.Contains("Through" & vbTab & IO.Path.Combine(inDir, "c.txt"), Dialogs.LogText("Log"))
+        Assert.Contains("Move" & vbTab & IO.Path.Combine(inDir, "a.txt"), Dialogs.LogText("Log"))
     End Sub
 
     <Fact>

@@ -45,6 +45,12 @@ Friend Class Dialogs
             .Select(Function(i) i.Text & ">" & IO.Path.GetFileName(i.SubItems(1).Text) & ">" & i.SubItems(2).Text).ToList()
     End Function
 
+    ''' <summary>Today's Log or ErrorLog file beside the program.</summary>
+    Public Shared Function LogText(ByVal name As String) As String
+        Dim path As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Log", name & "_" & Now.ToString("yyyyMMdd") & ".log")
+        Return If(IO.File.Exists(path), IO.File.ReadAllText(path), "")
+    End Function
+
     ''' <summary>A new empty folder under the temp folder.</summary>
     Public Shared Function NewDir() As String
         Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "ralleren-" & Guid.NewGuid().ToString("N"))).FullName

@@ -23,5 +23,6 @@ Public Class SubCpyTest
         Assert.True(IO.File.Exists(IO.Path.Combine(inDir, "sub", "other.txt")))
         Assert.True(IO.File.Exists(IO.Path.Combine(inDir, "sub", "bad_key.txt")))
         Assert.False(IO.File.Exists(IO.Path.Combine(outDir, "other.txt")))
+        Assert.Contains("ErrorCopy" & vbTab & IO.Path.Combine(inDir, "sub", "bad_key.txt"), Dialogs.LogText("ErrorLog"))
     End Sub
 End Class
