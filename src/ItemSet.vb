@@ -135,11 +135,12 @@ Module ItemSet
         Try
             For Each dirpath As String In IO.Directory.GetDirectories(stSourcePath, nameKeystr)
                 Try
-                    Dim stKeyIndex As Integer = dirpath.IndexOf(leftKey)
-                    Dim endKeyIndex As Integer = dirpath.IndexOf(rightKey, stKeyIndex + 1)
+                    Dim basename As String = IO.Path.GetFileName(dirpath)
+                    Dim stKeyIndex As Integer = basename.IndexOf(leftKey)
+                    Dim endKeyIndex As Integer = basename.IndexOf(rightKey, stKeyIndex + 1)
 
                     If stKeyIndex >= 0 And endKeyIndex > stKeyIndex + 1 Then
-                        Dim setName As String = dirpath.Substring(stKeyIndex + 1, endKeyIndex - stKeyIndex - 1)
+                        Dim setName As String = basename.Substring(stKeyIndex + 1, endKeyIndex - stKeyIndex - 1)
                         Dim desname As String = IO.Path.Combine(stDestPath, setName)
                         ' Whole folders are listed with kind "1", unlike the file builders.
                         Dim strs() As String = {IO.Path.GetFileName(dirpath), desname, "1"}

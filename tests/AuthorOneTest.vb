@@ -34,7 +34,8 @@ Public Class AuthorOneTest
 
     <Fact>
     Public Sub FoldersMoveTheirContentUnderTheNameFolder()
-        Dim inDir As String = Dialogs.NewDir(), outDir As String = Dialogs.NewDir()
+        ' The keys in the input folder's own path are not taken for the name.
+        Dim inDir As String = IO.Path.Combine(Dialogs.NewDir(), "[DL]", "in"), outDir As String = Dialogs.NewDir()
         Dialogs.Touch(IO.Path.Combine(inDir, "[Ann] x", "f.txt"))
         Dialogs.Touch(IO.Path.Combine(inDir, "[Ann] y.txt"))
         Dim listed As List(Of String) = Run(inDir, outDir, True, True)
