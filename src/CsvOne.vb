@@ -31,11 +31,11 @@ Public Class CsvOne
             End If
             Call Moromoro.ListSet(DoCpyInstance)
             DoCpyInstance.ShowDialog()
-            DoCpyInstance.Dispose()
 
         Catch ex As Exception
             MessageBox.Show("予期せぬエラーが発生したため、処理を終了します" & vbCrLf & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            DoCpyInstance.Dispose()
             Me.Cursor = Cursors.Default
             Me.Enabled = True
         End Try

@@ -33,12 +33,13 @@ Public Class MultiOne
             End If
             Call Moromoro.ListSet(DoCpyInstance)
             DoCpyInstance.ShowDialog()
-            ' ShowDialog does not dispose the form when it closes, so it is released here.
-            DoCpyInstance.Dispose()
 
         Catch ex As Exception
             MessageBox.Show("予期せぬエラーが発生したため、処理を終了します" & vbCrLf & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            ' ShowDialog does not dispose the form when it closes, and an early exit or an error skips
+            ' it, so the form is released here.
+            DoCpyInstance.Dispose()
             Me.Cursor = Cursors.Default
             Me.Enabled = True
         End Try
