@@ -34,7 +34,7 @@ Public Class AuthorOneTest
 
     <Fact>
     Public Sub FoldersMoveTheirContentUnderTheNameFolder()
-        ' The keys in the input folder's own path are not taken for the name.
+        ' 入力フォルダ自身のパスにあるキーはフォルダ名に使わない
         Dim inDir As String = IO.Path.Combine(Dialogs.NewDir(), "[DL]", "in"), outDir As String = Dialogs.NewDir()
         Dialogs.Touch(IO.Path.Combine(inDir, "[Ann] x", "f.txt"))
         Dialogs.Touch(IO.Path.Combine(inDir, "[Ann] y.txt"))
