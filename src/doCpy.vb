@@ -18,33 +18,33 @@ Public Class DoCpy
         Me.Cursor = Cursors.WaitCursor
 
         ' Frame 0 is this handler, so every log line starts with this class and method name.
-        Dim Method As New System.Diagnostics.StackTrace(False)
-        Dim RType As String = Method.GetFrame(0).GetMethod.ReflectedType.FullName
-        Dim MName As String = Method.GetFrame(0).GetMethod.Name
+        Dim objStackTrace As New System.Diagnostics.StackTrace(False)
+        Dim RType As String = objStackTrace.GetFrame(0).GetMethod.ReflectedType.FullName
+        Dim MName As String = objStackTrace.GetFrame(0).GetMethod.Name
 
 
-        Dim tKar As Integer
-        Dim tBar As Integer
+        Dim tFile As Integer
+        Dim tDir As Integer
         Dim tError As Integer
 
         Dim i As Integer
-        Dim iix As Integer
+        Dim tDone As Integer
         Dim StartTime As Date = DateTime.Now
         Dim EndTime As DateTime
 
-        Dim Dotestrad As Integer
-        tKar = 0
-        Dotestrad = 0
+        Dim tThrough As Integer
+        tFile = 0
+        tThrough = 0
         tError = 0
-        tBar = 0
-        iix = 0
+        tDir = 0
+        tDone = 0
         Try
 
             ' Only ticked rows are handled, from last to first. No rows are removed, so each index
             ' stays valid. If nothing is ticked, the summary shows all zeros and the form closes.
             For i = ListView1.Items.Count - 1 To 0 Step -1
 
-                Dim moveitemD As New ListViewItem
+                Dim moveitemD As ListViewItem
 
                 If ListView1.Items(i).Checked = True Then
                     moveitemD = ListView1.Items(i)
@@ -91,12 +91,12 @@ Public Class DoCpy
                         If Check2.Checked = False Then
                             If ListView1.Items(i).SubItems(2).Text = "1" Then
                                 ' CopyDirectory returns a number that is added to the error count.
-                                ' tBar counts folder entries however many of their files failed.
+                                ' tDir counts folder entries however many of their files failed.
                                 tError = tError + Moromoro.CopyDirectory(IO.Path.Combine(ItemSet.inSetDir, moveitemD.Text), IO.Path.Combine(moveitemD.SubItems(1).Text, moveitemD.Text), True, Check1.Checked)
-                                tBar = tBar + 1
+                                tDir = tDir + 1
                             Else
                                 ' If the target file already exists, it is logged as "Through" and
-                                ' counted in Dotestrad instead of being overwritten.
+                                ' counted in tThrough instead of being overwritten.
                                 If IO.File.Exists(IO.Path.Combine(moveitemD.SubItems(1).Text, moveitemD.Text)) = False Then
 
                                     ' A ticked Check1 shows only error dialogs. Otherwise the full
@@ -115,11 +115,11 @@ Public Class DoCpy
 
                                     Moromoro.WriteTraceLog(RType & "." & MName & vbTab & "Move" & vbTab & IO.Path.Combine(ItemSet.inSetDir, moveitemD.Text) & _
                                     vbTab & moveitemD.SubItems(1).Text, True, Nothing)
-                                    tKar = tKar + 1
+                                    tFile = tFile + 1
                                 Else
                                     Moromoro.WriteTraceLog(RType & "." & MName & vbTab & "Through" & vbTab & IO.Path.Combine(ItemSet.inSetDir, moveitemD.Text) & vbTab & moveitemD.SubItems(1).Text, True, Nothing)
 
-                                    Dotestrad = Dotestrad + 1
+                                    tThrough = tThrough + 1
                                 End If
 
 
@@ -127,7 +127,7 @@ Public Class DoCpy
                         Else
                             If ListView1.Items(i).SubItems(2).Text = "1" Then
                                 tError = tError + Moromoro.CopyDirectory(IO.Path.Combine(ItemSet.inSetDir, moveitemD.Text), IO.Path.Combine(moveitemD.SubItems(1).Text, moveitemD.Text), False, Check1.Checked)
-                                tBar = tBar + 1
+                                tDir = tDir + 1
                             Else
                                 If IO.File.Exists(IO.Path.Combine(moveitemD.SubItems(1).Text, moveitemD.Text)) = False Then
 
@@ -145,10 +145,10 @@ Public Class DoCpy
 
                                     Moromoro.WriteTraceLog(RType & "." & MName & vbTab & "Copy" & vbTab & IO.Path.Combine(ItemSet.inSetDir, moveitemD.Text) & _
                                     vbTab & moveitemD.SubItems(1).Text, True, Nothing)
-                                    tKar = tKar + 1
+                                    tFile = tFile + 1
                                 Else
                                     Moromoro.WriteTraceLog(RType & "." & MName & vbTab & "Through" & vbTab & IO.Path.Combine(ItemSet.inSetDir, moveitemD.Text) & vbTab & moveitemD.SubItems(1).Text, True, Nothing)
-                                    Dotestrad = Dotestrad + 1
+                                    tThrough = tThrough + 1
                                 End If
 
 
@@ -186,11 +186,11 @@ Public Class DoCpy
 
                     End Try
 
-                    ' Every ticked row advances the bar, failed or not. At the end, iix equals the
+                    ' Every ticked row advances the bar, failed or not. At the end, tDone equals the
                     ' Maximum set from the tick count.
-                    iix = iix + 1
-                    Label3.Text = (iix).ToString
-                    Me.ProgressBar1.Value = iix
+                    tDone = tDone + 1
+                    Label3.Text = tDone.ToString
+                    Me.ProgressBar1.Value = tDone
 
                     ' Lets the label and bar repaint between entries.
                     System.Windows.Forms.Application.DoEvents()
@@ -202,22 +202,22 @@ Public Class DoCpy
             If Check2.Checked = False Then
                 MessageBox.Show( _
                 "移動処理完了" & vbCrLf & vbCrLf & _
-                "移動ファイル件数　　　：" & CType("" & tKar, String) & vbCrLf & _
-                "既存ファイルスルー件数：" & CType("" & Dotestrad, String) & vbCrLf & _
-                "処理ディレクトリ件数　：" & CType("" & tBar, String) & vbCrLf & _
-                "処理エラー発生件数　　：" & CType("" & tError, String) & vbCrLf & _
-                "開始時刻　　　　　　　：" & CType("" & StartTime, String) & vbCrLf & _
-                "終了時刻　　　　　　　：" & CType("" & EndTime, String))
+                "移動ファイル件数　　　：" & tFile & vbCrLf & _
+                "既存ファイルスルー件数：" & tThrough & vbCrLf & _
+                "処理ディレクトリ件数　：" & tDir & vbCrLf & _
+                "処理エラー発生件数　　：" & tError & vbCrLf & _
+                "開始時刻　　　　　　　：" & StartTime & vbCrLf & _
+                "終了時刻　　　　　　　：" & EndTime)
 
             Else
                 MessageBox.Show( _
                 "コピー処理完了" & vbCrLf & vbCrLf & _
-                "コピーファイル件数　　：" & CType("" & tKar, String) & vbCrLf & _
-                "既存ファイルスルー件数：" & CType("" & Dotestrad, String) & vbCrLf & _
-                "処理ディレクトリ件数　：" & CType("" & tBar, String) & vbCrLf & _
-                "処理エラー発生件数　　：" & CType("" & tError, String) & vbCrLf & _
-                "開始時刻　　　　　　　：" & CType("" & StartTime, String) & vbCrLf & _
-                "終了時刻　　　　　　　：" & CType("" & EndTime, String))
+                "コピーファイル件数　　：" & tFile & vbCrLf & _
+                "既存ファイルスルー件数：" & tThrough & vbCrLf & _
+                "処理ディレクトリ件数　：" & tDir & vbCrLf & _
+                "処理エラー発生件数　　：" & tError & vbCrLf & _
+                "開始時刻　　　　　　　：" & StartTime & vbCrLf & _
+                "終了時刻　　　　　　　：" & EndTime)
             End If
 
         Catch ex As Exception
@@ -242,20 +242,20 @@ Public Class DoCpy
     ''' maximum equal to what the run will process.
     ''' </summary>
     Private Sub ListView1_ItemChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.ItemChecked
-        Dim m1c As Integer = 0
+        Dim checkedCount As Integer = 0
         For c1 As Integer = ListView1.Items.Count - 1 To 0 Step -1
             Try
                 If ListView1.Items(c1).Checked = True Then
-                    m1c = m1c + 1
+                    checkedCount = checkedCount + 1
                 End If
             Catch ex As Exception
 
             End Try
 
         Next
-        Label5.Text = m1c.ToString
+        Label5.Text = checkedCount.ToString
         ProgressBar1.Minimum = 0
-        ProgressBar1.Maximum = m1c '最大値
+        ProgressBar1.Maximum = checkedCount '最大値
 
     End Sub
 
@@ -276,20 +276,20 @@ Public Class DoCpy
     ''' </summary>
     Private Sub DoCpy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim m1c As Integer = 0
+        Dim checkedCount As Integer = 0
         For c1 As Integer = ListView1.Items.Count - 1 To 0 Step -1
             Try
                 If ListView1.Items(c1).Checked = True Then
-                    m1c = m1c + 1
+                    checkedCount = checkedCount + 1
                 End If
             Catch ex As Exception
 
             End Try
 
         Next
-        Label5.Text = m1c.ToString
+        Label5.Text = checkedCount.ToString
         ProgressBar1.Minimum = 0
-        ProgressBar1.Maximum = m1c '最大値
+        ProgressBar1.Maximum = checkedCount '最大値
     End Sub
 
 
