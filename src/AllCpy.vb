@@ -5,13 +5,13 @@ Public Class AllCpy
         Me.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        Dim intVal As Integer
-        Dim phase As DateTime  ' 処理開始時刻
+        Dim errCnt As Integer
+        Dim startTime As DateTime  ' 処理開始時刻
 
         ' 処理開始時刻設定
-        phase = Date.Now
+        startTime = Date.Now
 
-        intVal = 0
+        errCnt = 0
 
         ' Every Exit Sub inside this Try still runs the Finally block, so the cursor and form are
         ' restored after a declined prompt or a failed folder check too.
@@ -34,21 +34,21 @@ Public Class AllCpy
             ' same test later picks the move or copy wording of the final message.
             If Check2.Checked = False Then
                 ' The returned count is what the summary reports as the error count.
-                intVal = intVal + Moromoro.CopyDirectory(txtIn.Text, txtOut.Text, True, Check1.Checked)
+                errCnt = errCnt + Moromoro.CopyDirectory(txtIn.Text, txtOut.Text, True, Check1.Checked)
             Else
-                intVal = intVal + Moromoro.CopyDirectory(txtIn.Text, txtOut.Text, False, Check1.Checked)
+                errCnt = errCnt + Moromoro.CopyDirectory(txtIn.Text, txtOut.Text, False, Check1.Checked)
             End If
 
             ' ================================
             ' 処理終了
             ' ================================
-            Dim phase2 As DateTime  ' 処理終了時刻
-            phase2 = Date.Now
+            Dim endTime As DateTime  ' 処理終了時刻
+            endTime = Date.Now
 
             If Check2.Checked = False Then
-                MsgBox("移動処理完了" & vbCrLf & vbCrLf & "処理エラー発生件数　　：" & intVal & vbCrLf & "開始時刻：" & phase & vbCrLf & "終了時刻：" & phase2)
+                MsgBox("移動処理完了" & vbCrLf & vbCrLf & "処理エラー発生件数　　：" & errCnt & vbCrLf & "開始時刻：" & startTime & vbCrLf & "終了時刻：" & endTime)
             Else
-                MsgBox("コピー処理完了" & vbCrLf & vbCrLf & "処理エラー発生件数　　：" & intVal & vbCrLf & "開始時刻：" & phase & vbCrLf & "終了時刻：" & phase2)
+                MsgBox("コピー処理完了" & vbCrLf & vbCrLf & "処理エラー発生件数　　：" & errCnt & vbCrLf & "開始時刻：" & startTime & vbCrLf & "終了時刻：" & endTime)
             End If
         Catch ex As Exception
             MessageBox.Show("予期せぬエラーが発生したため、処理を終了します" & vbCrLf & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
