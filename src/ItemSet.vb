@@ -24,7 +24,6 @@ Module ItemSet
         Dim className As String = objStackTrace.GetFrame(0).GetMethod().ReflectedType.FullName
         Dim MethodName As String = objStackTrace.GetFrame(0).GetMethod().Name
         inSetDir = stSourcePath
-        Dim fileCount As Integer = 0
         ' Matches names whose part before the extension ends with endKey, e.g. endKey "01" matches
         ' "Foo Bar 01.zip".
         Dim endKeystr As String = "*" & endKey & ".*"
@@ -88,7 +87,6 @@ Module ItemSet
         Dim className As String = objStackTrace.GetFrame(0).GetMethod().ReflectedType.FullName
         Dim MethodName As String = objStackTrace.GetFrame(0).GetMethod().Name
         inSetDir = stSourcePath
-        Dim fileCount As Integer = 0
         Dim nameKeystr As String = "*" & nameKey & "*"
         AuthorFileOneSet = True
 
@@ -128,7 +126,6 @@ Module ItemSet
         Dim className As String = objStackTrace.GetFrame(0).GetMethod().ReflectedType.FullName
         Dim MethodName As String = objStackTrace.GetFrame(0).GetMethod().Name
         inSetDir = stSourcePath
-        Dim fileCount As Integer = 0
         Dim nameKeystr As String = "*" & nameKey & "*"
         AuthorDirOneSet = True
 
@@ -254,13 +251,13 @@ Module ItemSet
         Try
             For Each ItemPath As String In IO.Directory.GetFiles(stSourcePath, inFile)
                 Try
-                    Dim ItemName As String = IO.Path.Combine(stDestPath, IO.Path.GetFileName(ItemPath))
+                    Dim destFilePath As String = IO.Path.Combine(stDestPath, IO.Path.GetFileName(ItemPath))
                     ' An existing file of the same name is never overwritten; it is left in place
                     ' and logged as "Through".
-                    If Not IO.File.Exists(ItemName) Then
+                    If Not IO.File.Exists(destFilePath) Then
                         ' AllDialogs shows the shell progress and error dialogs; cancelling one
                         ' raises OperationCanceledException.
-                        My.Computer.FileSystem.MoveFile(ItemPath, ItemName, FileIO.UIOption.AllDialogs, FileIO.UICancelOption.ThrowException)
+                        My.Computer.FileSystem.MoveFile(ItemPath, destFilePath, FileIO.UIOption.AllDialogs, FileIO.UICancelOption.ThrowException)
                         WriteTraceLog(className & "." & MethodName & vbTab & "Move" & vbTab & ItemPath & vbTab & stDestPath, True, Nothing)
                     Else
                         WriteTraceLog(className & "." & MethodName & vbTab & "Through" & vbTab & ItemPath & vbTab & stDestPath, True, Nothing)
