@@ -67,7 +67,7 @@ Module Moromoro
     Function CsvRead(ByVal fileNameKey As String) As Boolean
         Dim tfp As _
             New Microsoft.VisualBasic.FileIO.TextFieldParser(fileNameKey _
-            , System.Text.Encoding.GetEncoding(65001))
+            , System.Text.Encoding.UTF8)
 
         Try
             Dim currentRecord() As String
@@ -285,7 +285,7 @@ Module Moromoro
             Dim sw As System.IO.StreamWriter = Nothing
             Try
                 'StreamWriterの作成
-                sw = New System.IO.StreamWriter(path, True, System.Text.Encoding.GetEncoding(65001))
+                sw = New System.IO.StreamWriter(path, True, System.Text.Encoding.UTF8)
 
                 '書き込み
                 sw.WriteLine(outline)
